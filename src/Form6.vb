@@ -86,7 +86,7 @@ Public Class Form6
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
             ' The grid gets the same binding source every time. Clearing DataSource first makes it
             ' rebind instead of ignoring an unchanged value.
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             ' With picker texts A and B, the caption reads "查询时间：A至B".
             tortevik.Form3.ToolStripTextBox1.Text = "查询时间：" + DateTimePicker1.Text + "至" + DateTimePicker2.Text
@@ -107,7 +107,7 @@ Public Class Form6
             conn.BindingSource4.DataSource = conn.sqlset
             conn.BindingSource4.DataMember = conn.tab
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             tortevik.Form3.ToolStripTextBox1.Text = Me.ComboBox1.Text
             Me.Close()
@@ -123,7 +123,7 @@ Public Class Form6
             conn.BindingSource4.DataSource = conn.sqlset
             conn.BindingSource4.DataMember = conn.tab
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             tortevik.Form3.ToolStripTextBox1.Text = Me.ComboBox2.Text
             Me.Close()
@@ -142,7 +142,7 @@ Public Class Form6
             conn.BindingSource4.DataSource = conn.sqlset
             conn.BindingSource4.DataMember = conn.tab
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             tortevik.Form3.ToolStripTextBox1.Text = "查询时间：" + DateTimePicker1.Text + "至" + DateTimePicker2.Text + "  " + ComboBox2.Text + " " + ComboBox1.Text
             Me.Close()
@@ -160,7 +160,7 @@ Public Class Form6
             conn.BindingSource4.DataSource = conn.sqlset
             conn.BindingSource4.DataMember = conn.tab
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             tortevik.Form3.ToolStripTextBox1.Text = "查询时间：" + DateTimePicker1.Text + "至" + DateTimePicker2.Text + "  " + ComboBox2.Text
             Me.Close()
@@ -179,7 +179,7 @@ Public Class Form6
             conn.BindingSource4.DataSource = conn.sqlset
             conn.BindingSource4.DataMember = conn.tab
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             tortevik.Form3.ToolStripTextBox1.Text = "查询时间：" + DateTimePicker1.Text + "至" + DateTimePicker2.Text + "  " + ComboBox1.Text
             Me.Close()
@@ -196,7 +196,7 @@ Public Class Form6
             conn.BindingSource4.DataSource = conn.sqlset
             conn.BindingSource4.DataMember = conn.tab
             tortevik.Form3.BindingNavigator1.BindingSource = conn.BindingSource4
-            tortevik.Form3.DataGridView1.DataSource = ""
+            tortevik.Form3.DataGridView1.DataSource = Nothing
             tortevik.Form3.DataGridView1.DataSource = conn.BindingSource4
             ' This combination has no date part, so the caption starts with the two spaces
             ' followed by the name and project.
