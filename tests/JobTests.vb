@@ -100,7 +100,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub OpeningDialogListsProjectsOnceAndAllNames()
-        Dim projects, names As List(Of String)
+        Dim projects As List(Of String) = Nothing, names As List(Of String) = Nothing
         Open(Sub(dlg)
                  projects = (From item In dlg.ComboBox1.Items Select dlg.ComboBox1.GetItemText(item)).ToList()
                  names = (From item In dlg.ComboBox2.Items Select dlg.ComboBox2.GetItemText(item)).ToList()
