@@ -33,7 +33,7 @@ Public Class Form6
             CheckBox1.Checked = True
             CheckBox2.Checked = True
             CheckBox3.Checked = True
-        ElseIf CheckBox4.Checked = False Then
+        ElseIf CheckBox4.Checked = False And CheckBox1.Checked = True And CheckBox2.Checked = True And CheckBox3.Checked = True Then
             CheckBox1.Checked = False
             CheckBox2.Checked = False
             CheckBox3.Checked = False
@@ -42,9 +42,9 @@ Public Class Form6
     End Sub
 
     ''' <summary>
-    ''' Unchecking select-all fires its handler, which unchecks all three boxes. So unchecking any
-    ''' one filter while select-all is on clears every filter. When select-all is already off,
-    ''' setting it to False raises no event.
+    ''' Unchecking one filter also unchecks select-all. Its handler then finds that filter off and
+    ''' leaves the other two as they are. When select-all is already off, setting it to False
+    ''' raises no event.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked = False Then

@@ -121,7 +121,7 @@ Public Class JobTests
         Dialog.CheckBox4.Checked = True
         Assert.All(boxes, Sub(box) Assert.True(box.Checked))
         Dialog.CheckBox2.Checked = False
-        Assert.All(boxes, Sub(box) Assert.False(box.Checked))
+        Assert.Equal({True, False, True}, From box In boxes Select box.Checked)
         Assert.False(Dialog.CheckBox4.Checked)
     End Sub
 
