@@ -2,7 +2,7 @@
 ''' Drives the program's own default instances of Form3 and Form6 against rows written here.
 ''' Runs in zh-CN (LANG=zh_CN.UTF-8), whose short date MariaDB reads.
 ''' </summary>
-Public Class JobTests
+Public Class QueryDialogTests
     Implements IDisposable
 
     ' classID, name, project, time, text: inserted in this order, so r4 has the highest ID.
